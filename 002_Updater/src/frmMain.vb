@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class frmMain
-    Private hkey As String = "HKEY_CURRENT_USER\Software\Moznet Fire Browser"
+    Private hkey As String = "HKEY_CURRENT_USER\Software\Weltavan Fire Browser"
     Public Function Anwendung_laeuft(ByVal Dateiname As String) As Boolean
         Try
             If Process.GetProcessesByName(Path.GetFileNameWithoutExtension(Dateiname)).Length > 1 Then
@@ -31,7 +31,7 @@ Public Class frmMain
                 If setting = "Yes" Then
                     Dim newupdate As New Net.WebClient
                     Dim neuversion As String = (newupdate.DownloadString("http://updates.example/AvailUpdate/version.txt"))
-                    Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Moznet Fire Browser.exe")
+                    Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Weltavan Fire Browser.exe")
                     If Not neuversion.Contains(meinversion.FileVersion) Then
                         tmr.Start()
                     End If
@@ -54,7 +54,7 @@ Public Class frmMain
         If setting = "Yes" Then
             Dim newupdate As New Net.WebClient
             Dim neuversion As String = (newupdate.DownloadString("http://updates.example/AvailUpdate/version.txt"))
-            Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Moznet Fire Browser.exe")
+            Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Weltavan Fire Browser.exe")
             If Not neuversion.Contains(meinversion.FileVersion) Then
                 NotifyIcon1.Visible = True
                 Application.DoEvents()
