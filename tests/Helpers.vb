@@ -52,6 +52,17 @@ Module Helpers
         Return updater
     End Function
 
+    ' Mono keeps a registry key as a folder of files, which a write or a delete changes in steps: the
+    ' Updater, polling every 250 ms, is held still meanwhile, so that it reads no half-changed key.
+    Sub WhileHeld(updater As Process, change As Action)
+        Process.Start("kill", "-STOP " & updater.Id).WaitForExit()
+        Try
+            change()
+        Finally
+            Process.Start("kill", "-CONT " & updater.Id).WaitForExit()
+        End Try
+    End Sub
+
     Sub WaitFor(condition As Func(Of Boolean))
         Dim watch As Stopwatch = Stopwatch.StartNew()
         Do Until condition()

@@ -28,7 +28,7 @@ Public Class UninstallerTests
                 form.rbUninstall.Checked = True
                 WhenDialogOpens(Sub(box) ClickButton(box, "Yes"))
                 ' Mono can't start a .bat: what runs before that is done.
-                Assert.Throws(Of ComponentModel.Win32Exception)(Sub() form.btnOK.PerformClick())
+                WhileHeld(updater, Sub() Assert.Throws(Of ComponentModel.Win32Exception)(Sub() form.btnOK.PerformClick()))
                 Assert.Equal({"DeleteAU"}, Registry.CurrentUser.OpenSubKey(ProductKey).GetValueNames())
                 Assert.Equal("Yes", Value(ProductKey, "DeleteAU"))
                 Assert.Equal("True", Value("Software\Microsoft\Internet Explorer", "Windows"))
@@ -82,5 +82,25 @@ Public Class UninstallerTests
         Assert.Equal("Weltavan Fire Browser is updated.", done)
         Assert.True(File.Exists(readme))
         Assert.False(File.Exists(InstallPath("Moznet.zip")))
+    End Sub
+
+    <Fact>
+    Sub UpdateDialogShowsWhyTheServerCantBeReached()
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+        Try
+            Using update As New Uninstaller.frmUpdate
+                update.Show()
+                Assert.Equal("Installed version: 1.0.0.0", update.lblInstalled.Text)
+                Assert.DoesNotContain("Available version", update.lblAvailable.Text)
+                Assert.NotEmpty(update.lblAvailable.Text)
+                Assert.Equal("", update.lblStatus.Text)
+                update.btnUpdate.PerformClick()
+                Assert.NotEmpty(update.lblStatus.Text)
+                Assert.NotEqual("Weltavan Fire Browser is updated.", update.lblStatus.Text)
+            End Using
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
     End Sub
 End Class

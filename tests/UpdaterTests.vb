@@ -25,6 +25,7 @@ Public Class UpdaterTests
             form.Show()
             Assert.False(form.tmr.Enabled)
             Assert.False(form.NotifyIcon1.Visible)
+            Assert.Equal("No", Value(ProductKey, "AutoUpdate"))
         End Using
     End Sub
 
@@ -63,7 +64,7 @@ Public Class UpdaterTests
     <Fact>
     Sub DeleteAUYesRemovesTheRunValueAndEnds()
         Using updater As Process = StartUpdater()
-            SetProductValue("DeleteAU", "Yes")
+            WhileHeld(updater, Sub() SetProductValue("DeleteAU", "Yes"))
             Assert.True(updater.WaitForExit(20000))
             Assert.Null(RunValue())
             ClearProduct()
