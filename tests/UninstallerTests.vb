@@ -29,7 +29,9 @@ Public Class UninstallerTests
                 WhenDialogOpens(Sub(box) ClickButton(box, "Yes"))
                 ' Mono can't start a .bat: what runs before that is done.
                 WhileHeld(updater, Sub() Assert.Throws(Of ComponentModel.Win32Exception)(Sub() form.btnOK.PerformClick()))
-                Assert.Equal({"DeleteAU"}, Registry.CurrentUser.OpenSubKey(ProductKey).GetValueNames())
+                Using product As RegistryKey = Registry.CurrentUser.OpenSubKey(ProductKey)
+                    Assert.Equal({"DeleteAU"}, product.GetValueNames())
+                End Using
                 Assert.Equal("Yes", Value(ProductKey, "DeleteAU"))
                 Assert.Equal("True", Value("Software\Microsoft\Internet Explorer", "Windows"))
                 Dim lines As String = File.ReadAllText(script)
