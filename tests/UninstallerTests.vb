@@ -47,6 +47,21 @@ Public Class UninstallerTests
     End Sub
 
     <Fact>
+    Sub UninstallConfirmedWithoutTheProductKeyStillRemovesTheProduct()
+        File.Delete(InstallPath("uninstall.bat"))
+        ClearProduct()
+        Using form As New Uninstaller.frmMain
+            form.Show()
+            form.rbUninstall.Checked = True
+            WhenDialogOpens(Sub(box) ClickButton(box, "Yes"))
+            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() form.btnOK.PerformClick())
+        End Using
+        Assert.Equal("Yes", Value(ProductKey, "DeleteAU"))
+        Assert.True(File.Exists(InstallPath("uninstall.bat")))
+        ClearProduct()
+    End Sub
+
+    <Fact>
     Sub UninstallDeclinedChangesNothing()
         Dim script As String = InstallPath("uninstall.bat")
         File.Delete(script)

@@ -14,9 +14,11 @@ Public Class frmMain
                 With sw
                     'So lets add our commands
                     .WriteLine("@CD /D " & Application.StartupPath)
-                    ' The script runs alongside this process, so erasing the running uninstaller
-                    ' works only once it has exited.
+                    ' The script runs alongside this process, so it erases the running uninstaller
+                    ' again until that has exited.
+                    .WriteLine(":uninstaller")
                     .WriteLine("@ERASE /Q /F " & Chr(34) & IO.Path.GetFileName(Application.ExecutablePath) & Chr(34)) 'this uninstaller
+                    .WriteLine("@IF EXIST " & Chr(34) & IO.Path.GetFileName(Application.ExecutablePath) & Chr(34) & " GOTO uninstaller")
                     ' GetFileName leaves a bare name, which resolves only because of the CD /D
                     ' line.
                     .WriteLine("@ERASE /Q /F " & Chr(34) & IO.Path.GetFileName(Application.StartupPath & "\Weltavan Fire Browser.exe") & Chr(34)) 'browser
@@ -32,9 +34,9 @@ Public Class frmMain
                 End With
             End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
-        ' Runs even when writing the script failed above.
         proc = Process.Start(procInfo) ' Start process lol
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -50,8 +52,7 @@ Public Class frmMain
         If rbUninstall.Checked = True Then
             Dim answer = MessageBox.Show("Are you sure to uninstall Weltavan Fire Browser?", "Weltavan Fire Browser Uninstaller", MessageBoxButtons.YesNo)
             If answer = DialogResult.Yes Then
-                ' Throws if the key is missing or has subkeys, and then no step below runs.
-                My.Computer.Registry.CurrentUser.DeleteSubKey("SOFTWARE\Weltavan Fire Browser")
+                My.Computer.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Weltavan Fire Browser", False)
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer", "Windows", "True")
                 ' SetValue creates any key it cannot find, so this recreates the key deleted
                 ' above, holding just the DeleteAU flag.

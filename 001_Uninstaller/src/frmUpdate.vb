@@ -20,7 +20,7 @@ Public Class frmUpdate
         End Try
         If installed Is Nothing Or available Is Nothing Then
             lblStatus.Text = ""
-        ElseIf Not available.Contains(installed) Then
+        ElseIf available.Trim() <> installed Then
             lblStatus.Text = "An update is available."
         Else
             lblStatus.Text = "Weltavan Fire Browser is up to date."
