@@ -32,7 +32,7 @@ Public Class frmMain
                     Dim newupdate As New Net.WebClient
                     Dim neuversion As String = (newupdate.DownloadString("http://updates.example/AvailUpdate/version.txt"))
                     Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Weltavan Fire Browser.exe")
-                    If Not neuversion.Contains(meinversion.FileVersion) Then
+                    If neuversion.Trim() <> meinversion.FileVersion Then
                         tmr.Start()
                     End If
                 ElseIf setting = "No" Then
@@ -45,28 +45,32 @@ Public Class frmMain
                 checker()
             End If
         Catch ex As Exception
-
+            tmr.Start()
         End Try
     End Sub
 
     Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-        Dim setting As String = My.Computer.Registry.GetValue(hkey, "AutoUpdate", Nothing)
-        If setting = "Yes" Then
-            Dim newupdate As New Net.WebClient
-            Dim neuversion As String = (newupdate.DownloadString("http://updates.example/AvailUpdate/version.txt"))
-            Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Weltavan Fire Browser.exe")
-            If Not neuversion.Contains(meinversion.FileVersion) Then
-                NotifyIcon1.Visible = True
-                Application.DoEvents()
-                NotifyIcon1.ShowBalloonTip(18000)
-                tmr.Stop()
+        Try
+            Dim setting As String = My.Computer.Registry.GetValue(hkey, "AutoUpdate", Nothing)
+            If setting = "Yes" Then
+                Dim newupdate As New Net.WebClient
+                Dim neuversion As String = (newupdate.DownloadString("http://updates.example/AvailUpdate/version.txt"))
+                Dim meinversion As Diagnostics.FileVersionInfo = Diagnostics.FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Weltavan Fire Browser.exe")
+                If neuversion.Trim() <> meinversion.FileVersion Then
+                    NotifyIcon1.Visible = True
+                    Application.DoEvents()
+                    NotifyIcon1.ShowBalloonTip(18000)
+                    tmr.Stop()
+
+                End If
+            ElseIf setting = "No" Then
+                tmr.Start()
+                NotifyIcon1.Visible = False
 
             End If
-        ElseIf setting = "No" Then
-            tmr.Start()
-            NotifyIcon1.Visible = False
+        Catch ex As Exception
 
-        End If
+        End Try
     End Sub
 
     Private Sub RemindMeLaterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemindMeLaterToolStripMenuItem.Click
