@@ -63,6 +63,17 @@ Module Helpers
         End Try
     End Sub
 
+    ' Runs check with the update server out of reach: requests go to a closed port.
+    Sub WhileServerUnreachable(check As Action)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+        Try
+            check()
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
     Sub WaitFor(condition As Func(Of Boolean))
         Dim watch As Stopwatch = Stopwatch.StartNew()
         Do Until condition()

@@ -103,21 +103,17 @@ Public Class UninstallerTests
 
     <Fact>
     Sub UpdateDialogShowsWhyTheServerCantBeReached()
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
-        Try
-            Using update As New Uninstaller.frmUpdate
-                update.Show()
-                Assert.Equal("Installed version: 1.0.0.0", update.lblInstalled.Text)
-                Assert.DoesNotContain("Available version", update.lblAvailable.Text)
-                Assert.NotEmpty(update.lblAvailable.Text)
-                Assert.Equal("", update.lblStatus.Text)
-                update.btnUpdate.PerformClick()
-                Assert.NotEmpty(update.lblStatus.Text)
-                Assert.NotEqual("Weltavan Fire Browser is updated.", update.lblStatus.Text)
-            End Using
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-        End Try
+        WhileServerUnreachable(Sub()
+                                   Using update As New Uninstaller.frmUpdate
+                                       update.Show()
+                                       Assert.Equal("Installed version: 1.0.0.0", update.lblInstalled.Text)
+                                       Assert.DoesNotContain("Available version", update.lblAvailable.Text)
+                                       Assert.NotEmpty(update.lblAvailable.Text)
+                                       Assert.Equal("", update.lblStatus.Text)
+                                       update.btnUpdate.PerformClick()
+                                       Assert.NotEmpty(update.lblStatus.Text)
+                                       Assert.NotEqual("Weltavan Fire Browser is updated.", update.lblStatus.Text)
+                                   End Using
+                               End Sub)
     End Sub
 End Class

@@ -42,17 +42,13 @@ Public Class UpdaterTests
     <Fact>
     Sub TickWithTheServerUnreachableKeepsTheTimer()
         Using form As Updater.frmMain = StartForm()
-            Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
-            Try
-                form.tmr.Interval = 10
-                Dim watch As Stopwatch = Stopwatch.StartNew()
-                WaitFor(Function() watch.ElapsedMilliseconds > 500)
-                Assert.True(form.tmr.Enabled)
-                Assert.False(form.NotifyIcon1.Visible)
-            Finally
-                Net.WebRequest.DefaultWebProxy = proxy
-            End Try
+            WhileServerUnreachable(Sub()
+                                       form.tmr.Interval = 10
+                                       Dim watch As Stopwatch = Stopwatch.StartNew()
+                                       WaitFor(Function() watch.ElapsedMilliseconds > 500)
+                                       Assert.True(form.tmr.Enabled)
+                                       Assert.False(form.NotifyIcon1.Visible)
+                                   End Sub)
         End Using
     End Sub
 
