@@ -5,7 +5,6 @@ Public Class frmMain
     Public hkey As String = "HKEY_CURRENT_USER\SOFTWARE\Weltavan Fire Browser"
 
     Private Sub DeleteFiles()
-        Dim proc As Process
         Dim procInfo As New ProcessStartInfo
         procInfo.FileName = Application.StartupPath & "\uninstall.bat" 'set name
         procInfo.WindowStyle = ProcessWindowStyle.Hidden ' so we cant see it hehe
@@ -37,7 +36,7 @@ Public Class frmMain
             MessageBox.Show(ex.Message)
             Exit Sub
         End Try
-        proc = Process.Start(procInfo) ' Start process lol
+        Process.Start(procInfo) ' Start process lol
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Preselected, so OK never uninstalls unless the user picks it.
